@@ -87,6 +87,14 @@ Public Class JobTests
         Return Clipboard.GetText()
     End Function
 
+    ' Types an expression in frmTest, chooses the result form, clicks Test and reads the results.
+    Private Shared Function RunExpression(ByVal test As frmTest, ByVal expression As String, ByVal form As String) As String
+        DirectCast(Part(test, "txtTestExpression"), TextBox).Text = expression
+        DirectCast(Part(test, form), RadioButton).Checked = True
+        DirectCast(Part(test, "btnTest"), Button).PerformClick()
+        Return DirectCast(Part(test, "rtbResults"), RichTextBox).Text
+    End Function
+
     ' Starts the program as its Sub Main does and hands the main window to act at the first tick.
     ' Returns False when the program still runs at the next tick; it is then closed.
     Private Shared Function RunProgram(ByVal act As Action(Of frmXmlPathfinder)) As Boolean
@@ -180,10 +188,7 @@ Public Class JobTests
     Public Sub Job8_RunExpressionThenClose()
         Dim test As New frmTest(WriteXml(Library))
         test.Show()
-        DirectCast(Part(test, "txtTestExpression"), TextBox).Text = "//book/@*"
-        DirectCast(Part(test, "optValueOnly"), RadioButton).Checked = True
-        DirectCast(Part(test, "btnTest"), Button).PerformClick()
-        Assert.Equal("5" & Environment.NewLine & "en" & Environment.NewLine, DirectCast(Part(test, "rtbResults"), RichTextBox).Text)
+        Assert.Equal("5" & Environment.NewLine & "en" & Environment.NewLine, RunExpression(test, "//book/@*", "optValueOnly"))
         DirectCast(Part(test, "btnClose"), Button).PerformClick()
         Assert.True(test.IsDisposed)
     End Sub
@@ -202,6 +207,7 @@ Public Class JobTests
     Public Sub Job10_ExitEndsTheProgram()
         Assert.True(RunProgram(Sub(main) Click(main, "tspExit")))
     End Sub
+
     <Fact>
     Public Sub Tree_EachNodeTypeHasItsTextTagAndImage_AttributesBeforeChildren()
         Using main As frmXmlPathfinder = Opened("<?xml version=""1.0""?><!--note--><r a=""1""><b/>t<![CDATA[c]]></r>")
@@ -235,16 +241,10 @@ Public Class JobTests
     Public Sub Test_InnerAndOuterXml_AndAMalformedExpression()
         Using test As New frmTest(WriteXml(Library))
             test.Show()
-            Dim run As Func(Of String, String, String) = Function(expression, form)
-                                                              DirectCast(Part(test, "txtTestExpression"), TextBox).Text = expression
-                                                              DirectCast(Part(test, form), RadioButton).Checked = True
-                                                              DirectCast(Part(test, "btnTest"), Button).PerformClick()
-                                                              Return DirectCast(Part(test, "rtbResults"), RichTextBox).Text
-                                                          End Function
-            Assert.Equal("Dune" & Environment.NewLine, run("//title", "optInnerXml"))
-            Assert.Equal("<title>Dune</title>" & Environment.NewLine, run("//title", "optOuterXml"))
+            Assert.Equal("Dune" & Environment.NewLine, RunExpression(test, "//title", "optInnerXml"))
+            Assert.Equal("<title>Dune</title>" & Environment.NewLine, RunExpression(test, "//title", "optOuterXml"))
             Dim results As String = Nothing
-            Assert.Equal("XPath Error", MessageOf(Sub() results = run("//book[", "optOuterXml")))
+            Assert.Equal("XPath Error", MessageOf(Sub() results = RunExpression(test, "//book[", "optOuterXml")))
             Assert.Equal("", results)
         End Using
     End Sub

@@ -126,6 +126,9 @@ Public Class frmXmlPathfinder
 
     Private Sub copyTextToClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles copyTextToClipboardToolStripMenuItem.Click
+        If treeXml.SelectedNode Is Nothing Then
+            Exit Sub
+        End If
         Dim nodText As String = treeXml.SelectedNode.Text
         ' Passing True keeps the text on the clipboard after the application exits.
         Clipboard.SetDataObject(nodText, True)
@@ -133,25 +136,26 @@ Public Class frmXmlPathfinder
 
     Private Sub copyFullPathToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles copyFullPathToolStripMenuItem.Click
+        If treeXml.SelectedNode Is Nothing Then
+            Exit Sub
+        End If
         Try
             'Get path
             Dim nodPath As String = treeXml.SelectedNode.FullPath
             nodPath = nodPath.Replace("#document", "/")
             Dim tmpInt As Integer = 0
-            tmpInt = nodPath.LastIndexOf("@")
-            ' This step moves back to the "/" before "@", which becomes "[". With no "@", tmpInt
-            ' is -2, Remove throws, and the Catch copies the plain path.
+            tmpInt = nodPath.LastIndexOf("/@") + 1
+            ' This step moves back to the "/" before "@", which becomes "[". With no "/@", tmpInt
+            ' is -1, Remove throws, and the Catch copies the plain path.
             tmpInt -= 1
             If Not tmpInt = 0 Then
                 nodPath = nodPath.Remove(tmpInt, 1)
                 nodPath = nodPath.Insert(tmpInt, "[")
-                ' This is measured on the unreplaced FullPath, while tmpInt is measured on
-                ' nodPath.
+                ' This is measured on the unreplaced FullPath; less 8 it is an index in nodPath.
                 Dim firstSlash As Integer = treeXml.SelectedNode.FullPath.LastIndexOf("/")
-                If firstSlash < tmpInt Then
-                    'At root of document
-                    nodPath += "='KeyValueHere')"
-                    End
+                If firstSlash - 8 <= tmpInt Then
+                    'The attribute itself is selected, so a placeholder stands for its value
+                    nodPath += "='KeyValueHere']"
                 Else
                     ' The 8 maps a FullPath index onto nodPath, because "#document" has 9
                     ' characters and "/" has 1. With the value node under an attribute selected,

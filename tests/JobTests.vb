@@ -158,9 +158,13 @@ Public Class JobTests
 
     <Fact>
     Public Sub Job5_CopyPathToQueryAnAttribute_OrThePlainPathWithoutOne()
-        Using main As frmXmlPathfinder = Opened(Library)
+        Using main As frmXmlPathfinder = Opened("<library><book id=""5"" mail=""ann@example.com""><title>Dune</title><author>someone.long@example.com</author></book></library>")
             Assert.Equal("//library/book[@id='5']", Copied(main, "library/book/@id/5", "copyFullPathToolStripMenuItem"))
             Assert.Equal("//library/book/title", Copied(main, "library/book/title", "copyFullPathToolStripMenuItem"))
+            ' The attribute itself, and an "@" inside a value or a text, which is no attribute.
+            Assert.Equal("//library/book[@id='KeyValueHere']", Copied(main, "library/book/@id", "copyFullPathToolStripMenuItem"))
+            Assert.Equal("//library/book[@mail='ann@example.com']", Copied(main, "library/book/@mail/ann@example.com", "copyFullPathToolStripMenuItem"))
+            Assert.Equal("//library/book/author/someone.long@example.com", Copied(main, "library/book/author/someone.long@example.com", "copyFullPathToolStripMenuItem"))
         End Using
     End Sub
 

@@ -143,25 +143,23 @@ Public Class frmXmlPathfinder
             'Get path
             Dim nodPath As String = treeXml.SelectedNode.FullPath
             nodPath = nodPath.Replace("#document", "/")
-            Dim tmpInt As Integer = 0
-            tmpInt = nodPath.LastIndexOf("/@") + 1
-            ' This step moves back to the "/" before "@", which becomes "[". With no "/@", tmpInt
-            ' is -1, Remove throws, and the Catch copies the plain path.
-            tmpInt -= 1
-            If Not tmpInt = 0 Then
-                nodPath = nodPath.Remove(tmpInt, 1)
-                nodPath = nodPath.Insert(tmpInt, "[")
+            Dim attrSlash As Integer = nodPath.LastIndexOf("/@")
+            ' The "/" before "@" becomes "[". With no "/@", attrSlash is -1, Remove throws, and the
+            ' Catch copies the plain path.
+            If Not attrSlash = 0 Then
+                nodPath = nodPath.Remove(attrSlash, 1)
+                nodPath = nodPath.Insert(attrSlash, "[")
                 ' This is measured on the unreplaced FullPath; less 8 it is an index in nodPath.
-                Dim firstSlash As Integer = treeXml.SelectedNode.FullPath.LastIndexOf("/")
-                If firstSlash - 8 <= tmpInt Then
+                Dim lastSlash As Integer = treeXml.SelectedNode.FullPath.LastIndexOf("/")
+                If lastSlash - 8 <= attrSlash Then
                     'The attribute itself is selected, so a placeholder stands for its value
                     nodPath += "='KeyValueHere']"
                 Else
                     ' The 8 maps a FullPath index onto nodPath, because "#document" has 9
                     ' characters and "/" has 1. With the value node under an attribute selected,
                     ' "#document/root/item/@id/5" becomes "//root/item[@id='5']".
-                    nodPath = nodPath.Remove(firstSlash - 8, 1)
-                    nodPath = nodPath.Insert(firstSlash - 8, "='")
+                    nodPath = nodPath.Remove(lastSlash - 8, 1)
+                    nodPath = nodPath.Insert(lastSlash - 8, "='")
                     nodPath += "']"
                 End If
             End If

@@ -118,7 +118,7 @@ Public Class JobTests
     End Function
 
     <Fact>
-    Public Sub Job1_StartShowsMainWindowWithMenusAndEmptyTree()
+    Public Sub StartShowsMainWindowWithMenusAndEmptyTree()
         Dim seen As String = Nothing
         RunProgram(Sub(main)
                        seen = main.Text & "|" & String.Join(",", DirectCast(Part(main, "menuStrip1"), MenuStrip).Items.Cast(Of ToolStripItem).Select(Function(i) i.Text)) & "|" & Tree(main).Nodes.Count
@@ -128,7 +128,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job2_OpenShowsTreeAndTitle()
+    Public Sub OpenShowsTreeAndTitle()
         Dim path As String = WriteXml(Library)
         Using main As New frmXmlPathfinder
             main.Show()
@@ -141,7 +141,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job3_SelectingANodeShowsItsPathAndType()
+    Public Sub SelectingANodeShowsItsPathAndType()
         Using main As frmXmlPathfinder = Opened(Library)
             SelectNode(main, "library/book/@id")
             Assert.Equal("Selected Path: //library/book/@id", DirectCast(Part(main, "statusPath"), ToolStripItem).Text)
@@ -150,14 +150,14 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job4_CopyNodeText()
+    Public Sub CopyNodeText()
         Using main As frmXmlPathfinder = Opened(Library)
             Assert.Equal("Dune", Copied(main, "library/book/title/Dune", "copyTextToClipboardToolStripMenuItem"))
         End Using
     End Sub
 
     <Fact>
-    Public Sub Job5_CopyPathToQueryAnAttribute_OrThePlainPathWithoutOne()
+    Public Sub CopyPathToQueryAnAttribute_OrThePlainPathWithoutOne()
         Using main As frmXmlPathfinder = Opened("<library><book id=""5"" mail=""ann@example.com""><title>Dune</title><author>someone.long@example.com</author></book></library>")
             Assert.Equal("//library/book[@id='5']", Copied(main, "library/book/@id/5", "copyFullPathToolStripMenuItem"))
             Assert.Equal("//library/book/title", Copied(main, "library/book/title", "copyFullPathToolStripMenuItem"))
@@ -169,14 +169,14 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job6_CopyPathExactly()
+    Public Sub CopyPathExactly()
         Using main As frmXmlPathfinder = Opened(Library)
             Assert.Equal("//library/book/@id/5", Copied(main, "library/book/@id/5", "copyFullPathAsIsToolStripMenuItem"))
         End Using
     End Sub
 
     <Fact>
-    Public Sub Job7_OpenTestWindow_OnlyAfterAFileIsOpened()
+    Public Sub OpenTestWindow_OnlyAfterAFileIsOpened()
         Using main As New frmXmlPathfinder
             Assert.Equal("Invalid File", MessageOf(Sub() Click(main, "tspOpenTest")))
             Dim path As String = WriteXml(Library)
@@ -189,7 +189,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job8_RunExpressionThenClose()
+    Public Sub RunExpressionThenClose()
         Dim test As New frmTest(WriteXml(Library))
         test.Show()
         Assert.Equal("5" & Environment.NewLine & "en" & Environment.NewLine, RunExpression(test, "//book/@*", "optValueOnly"))
@@ -198,7 +198,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job9_HelpOpensHelpWindow()
+    Public Sub HelpOpensHelpWindow()
         Using main As New frmXmlPathfinder
             Click(main, "tspOpenHelp")
             Using help As frmHelp = Application.OpenForms.OfType(Of frmHelp).Single()
@@ -208,7 +208,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job10_ExitEndsTheProgram()
+    Public Sub ExitEndsTheProgram()
         Assert.True(RunProgram(Sub(main) Click(main, "tspExit")))
     End Sub
 
